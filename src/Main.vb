@@ -308,6 +308,36 @@ Public Class Main
         tsiDispVisible.Checked = True
     End Sub
 
+    Private Sub tsiOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim filePath As String
+        Dim LEVEL As MicroStationDGN.Level
+        Dim dr As DataGridViewRow
+
+        ' カレント行の図面を MicroStation で開く(ユーザーが続けて作業するので終了しない)
+        MSApp = New MicroStationDGN.Application
+        MSApp.Visible = True
+        filePath = dgList.CurrentRow.Cells.Item("dgiFilePath").Value
+        MSApp.OpenDesignFile(filePath, False, MicroStationDGN.MsdV7Action.msdV7ActionAsk)
+
+        ' 表示式の場合、選択したレイヤ以外を非表示にする
+        If tsiDispVisible.Checked Then
+            For Each LEVEL In MSApp.ActiveModelReference.Levels
+                LEVEL.IsDisplayed = False
+            Next
+        End If
+
+        ' 開いた図面の選択行のみ(他の図面の行は対象外)
+        For Each dr In dgList.SelectedRows
+            If dr.Cells.Item("dgiFilePath").Value = filePath Then
+                If tsiDispVisible.Checked Then
+                    MSApp.ActiveModelReference.Levels.Item(dr.Cells.Item("dgiLevel").Value).IsDisplayed = True
+                Else
+                    ' 選択式の場合、レイヤ上の要素を選択する
+                    Call SelectByLevel(dr.Cells.Item("dgiLevel").Value)
+                End If
+            End If
+        Next dr
+    End Sub
 
     Private Sub SelectByLevel(ByVal levelName As String)
         Dim scan_crit As MicroStationDGN.ElementScanCriteria = New MicroStationDGN.ElementScanCriteria
