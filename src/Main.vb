@@ -37,8 +37,8 @@ Public Class Main
         Me.cmiFreeze.Checked = My.Settings.FreezeVisible
         Me.cmiPlot.Checked = My.Settings.PlotVisible
 
-        Me.tsiDispVisible.Checked = My.Settings.DisplayVisible
-        Me.tsiDispSelect.Checked = Not My.Settings.DisplayVisible
+        Me.tsiDispVisible.Checked = My.Settings.DispVisible
+        Me.tsiDispSelect.Checked = Not My.Settings.DispVisible
 
         ' Called directly because the handlers fire only on clicks or actual changes, so settings
         ' equal to the designer defaults would leave columns out of sync.
@@ -77,9 +77,7 @@ Public Class Main
         My.Settings.FreezeVisible = Me.cmiFreeze.Checked
         My.Settings.PlotVisible = Me.cmiPlot.Checked
 
-        ' DisplayVisible is also written from cmiDisplay above; this later write decides the
-        ' stored value, and Load reads it back into both cmiDisplay and the two toolbar buttons.
-        My.Settings.DisplayVisible = Me.tsiDispVisible.Checked
+        My.Settings.DispVisible = Me.tsiDispVisible.Checked
 
     End Sub
 
