@@ -1,8 +1,6 @@
 ' MicroStation の自動化インターフェイス(MicroStationDGN)のスタンドイン。MicroStation 本体ではない。
 ' 図面を DXF テキスト(グループコードと値の行の組)として読み、拡張子は問わない。
 ' PD_LevelList が呼ぶメンバだけを持つ。
-Imports System.Collections.Generic
-
 Namespace MicroStationDGN
 
     Public Enum MsdV7Action
@@ -60,7 +58,6 @@ Namespace MicroStationDGN
             Dim value As String
             Dim LEVEL As Level = Nothing
             Dim elm As Element = Nothing
-            Dim layerNames As New List(Of String)
             Dim i As Integer
 
             lines = IO.File.ReadAllLines(fileName)
@@ -81,7 +78,6 @@ Namespace MicroStationDGN
                     ElseIf section = "ENTITIES" Then
                         elm = New Element
                         Call m_Elements.Add(elm)
-                        Call layerNames.Add("0")
                     End If
                 ElseIf code = "2" And section = "" Then
                     section = value
@@ -90,7 +86,7 @@ Namespace MicroStationDGN
                 ElseIf section = "HEADER" And headerVar = "$CLAYER" And code = "8" Then
                     activeName = value
                 ElseIf elm IsNot Nothing And code = "8" Then
-                    layerNames(layerNames.Count - 1) = value
+                    elm.LevelName = value
                 ElseIf LEVEL IsNot Nothing Then
                     Select Case code
                         Case "2" : LEVEL.Name = value
@@ -113,9 +109,9 @@ Namespace MicroStationDGN
                 LEVEL.IsActive = (LEVEL.Name = activeName)
             Next
             ' 要素のあるレイヤが使用中
-            For i = 0 To m_Elements.Count - 1
-                m_Elements(i).Level = m_Levels.Item(layerNames(i))
-                If m_Elements(i).Level IsNot Nothing Then m_Elements(i).Level.IsInUse = True
+            For Each elm In m_Elements
+                elm.Level = m_Levels.Item(elm.LevelName)
+                If elm.Level IsNot Nothing Then elm.Level.IsInUse = True
             Next
         End Sub
 
@@ -176,6 +172,7 @@ Namespace MicroStationDGN
 
     Public Class Element
         Public Property Level As Level
+        Friend LevelName As String = "0"
     End Class
 
     Public Class ElementScanCriteria
