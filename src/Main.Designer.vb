@@ -380,7 +380,7 @@ Partial Class Main
         '
         'OFDDGN
         '
-        Me.OFDDGN.Filter = "図面ファイル(*.dgn;*.dwg;*.dxf)|*.dgn;*.dwg;*.dxf)"
+        Me.OFDDGN.Filter = "図面ファイル(*.dgn;*.dwg;*.dxf)|*.dgn;*.dwg;*.dxf"
         Me.OFDDGN.Multiselect = True
         '
         'ToolStrip2
