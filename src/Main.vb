@@ -81,7 +81,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub dgLevel_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgList.DragDrop
+    Private Sub dgList_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgList.DragDrop
         Dim dragFileName() As String    'ドラッグされたファイル名の配列
         Dim i As Integer
 
@@ -147,7 +147,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub dgLevel_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgList.DragEnter
+    Private Sub dgList_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgList.DragEnter
         ' ファイルのみ受け付ける
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Move

@@ -38,14 +38,14 @@ Public Class MainTests
         Return filePath
     End Function
 
-    ' 一覧のドラッグ処理(dgLevel_DragEnter・dgLevel_DragDrop)を呼ぶ
+    ' 一覧のドラッグ処理(dgList_DragEnter・dgList_DragDrop)を呼ぶ
     Private Sub DragTo(ByVal form As Main, ByVal handler As String, ByVal e As DragEventArgs)
         GetType(Main).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form.dgList, e})
     End Sub
 
     ' 一覧にファイルをドロップする
     Private Sub Drop(ByVal form As Main, ByVal ParamArray files() As String)
-        Call DragTo(form, "dgLevel_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.None))
+        Call DragTo(form, "dgList_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.None))
     End Sub
 
     Private Function Cells(ByVal row As DataGridViewRow) As Object()
@@ -102,8 +102,8 @@ Public Class MainTests
         Dim row As DataGridViewRow
 
         ' ファイルだけを受け付ける
-        Call DragTo(form, "dgLevel_DragEnter", enter)
-        Call DragTo(form, "dgLevel_DragEnter", text)
+        Call DragTo(form, "dgList_DragEnter", enter)
+        Call DragTo(form, "dgList_DragEnter", text)
         Assert.Equal(DragDropEffects.Move, enter.Effect)
         Assert.Equal(DragDropEffects.None, text.Effect)
 
